@@ -12,12 +12,12 @@ Namespace ElnetoShared
         End Function
 
         ''' <summary>
-        ''' Fills strings from the module's language file beside the program, moduleName.lang: one
+        ''' Fills strings from the module's language file beside these libraries, moduleName.lang: one
         ''' Index=Text entry a line, keyed by its index.
         ''' </summary>
         Public Shared Sub YSUtil_LoadLanguageStrings(ByRef strings As Collection, ByVal moduleName As String)
             strings = New Collection
-            For Each line As String In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, moduleName & ".lang"))
+            For Each line As String In File.ReadAllLines(Path.Combine(Path.GetDirectoryName(GetType(CYSUtil).Assembly.Location), moduleName & ".lang"))
                 Dim split As Integer = line.IndexOf("="c)
                 If split > 0 Then strings.Add(line.Substring(split + 1), line.Substring(0, split))
             Next
