@@ -105,6 +105,7 @@ Public Class JobTests
         Assert.Equal("MessageClass=IPM.Contact|FullName=Ann Lee|BusinessFaxNumber=Fax:555 0101|HomeFaxNumber=Fax:555 0102|OtherFaxNumber=Fax:555 0103|" &
                      "Email1Address=ann@example.com|Email2Address=ann2@example.com|Email3Address=ann3@example.com", Item("Contacts", "ann"))
         Assert.Contains("BusinessFaxNumber=Fax:555 0201", Item("Business", "carl"))
+        Assert.Equal("MessageClass=IPM.DistList|Subject=Team", Item("Contacts", "team"))
         Assert.Equal("Changed 2 contacts in 2 folders.", Find(Of Label)("lblFolderName").Text)
         Assert.Equal("False", Saved("LastShowHide"))
         Dim log As String = File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData),

@@ -5,7 +5,7 @@ Imports Xunit
 ''' <summary>
 ''' Opens the page in the host example from a clean settings section, on a store written to a
 ''' temporary folder: Contacts holds Ann, with every field, and a distribution list; Business holds
-''' Carl. Modal boxes that a step shows are answered by Answering, never left open.
+''' Carl. Every modal box is answered, by Answering or else by cancelling it and failing the test.
 ''' </summary>
 Public MustInherit Class PageTest
     Implements IDisposable
@@ -15,8 +15,12 @@ Public MustInherit Class PageTest
     Protected ReadOnly Store As String = Path.Combine(Path.GetTempPath(), "HideFaxNumberTests", Guid.NewGuid().ToString("N"))
     Protected Host As HostWindow
     Protected Page As UC1
-    ''' <summary>The title and message of each modal box shown during Answering.</summary>
+    ''' <summary>The title and message of each modal box shown.</summary>
     Protected ReadOnly Boxes As New List(Of String)
+    Private ReadOnly m_answers As New Queue(Of Object)
+    Private ReadOnly m_unanswered As New List(Of String)
+    Private ReadOnly m_seen As New HashSet(Of Form)
+    Private ReadOnly m_boxWatch As New Timer With {.Interval = 50}
 
     Protected Sub New()
         Try
@@ -30,10 +34,12 @@ Public MustInherit Class PageTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        m_boxWatch.Dispose()
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             form.Dispose()
         Next
         Directory.Delete(Store, True)
+        Assert.Empty(m_unanswered)
     End Sub
 
     Protected Shared Sub Save(ByVal key As String, ByVal value As String)
@@ -66,6 +72,10 @@ Public MustInherit Class PageTest
 
     ''' <summary>Starts the host example on the store, as its start command does, and shows it.</summary>
     Protected Sub Open()
+        If Not m_boxWatch.Enabled Then
+            AddHandler m_boxWatch.Tick, AddressOf AnswerBox
+            m_boxWatch.Start()
+        End If
         Host = New HostWindow(Store)
         Host.Show()
         Application.DoEvents()
@@ -103,37 +113,34 @@ Public MustInherit Class PageTest
             Invoke(control, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
     End Sub
 
-    ''' <summary>
-    ''' Runs the step and answers the modal boxes that it shows, in turn: a String clicks the button
-    ''' with that text, an Action(Of Form) does what it says. A box with no answer left is cancelled.
-    ''' </summary>
+    ''' <summary>Runs the step; the modal boxes that it shows are answered in turn by the answers given.</summary>
     Protected Sub Answering(ByVal stepToRun As Action, ParamArray answers() As Object)
-        Dim pending As New Queue(Of Object)(answers)
-        Dim seen As New HashSet(Of Form)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                Dim box As Form = Application.OpenForms.Cast(Of Form).ToList().LastOrDefault(Function(f) f.Modal AndAlso Not seen.Contains(f))
-                If box Is Nothing Then Return
-                seen.Add(box)
-                Dim message As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                Boxes.Add(box.Text & ": " & If(message Is Nothing, "", message.GetValue(box)))
-                Dim answer As Object = If(pending.Count > 0, pending.Dequeue(), Nothing)
-                If TypeOf answer Is String Then
-                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
-                ElseIf answer IsNot Nothing Then
-                    CType(answer, Action(Of Form))(box)
-                Else
-                    box.DialogResult = DialogResult.Cancel
-                End If
-            End Sub
-        timer.Start()
-        Try
-            stepToRun()
-        Finally
-            timer.Dispose()
-        End Try
-        Assert.Empty(pending)
+        For Each answer As Object In answers
+            m_answers.Enqueue(answer)
+        Next
+        stepToRun()
+        Assert.Empty(m_answers)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal box: a String clicks the button with that text, an Action(Of Form)
+    ''' does what it says. A box with no answer left is cancelled, and the test fails.
+    ''' </summary>
+    Private Sub AnswerBox()
+        Dim box As Form = Application.OpenForms.Cast(Of Form).ToList().LastOrDefault(Function(f) f.Modal AndAlso Not m_seen.Contains(f))
+        If box Is Nothing Then Return
+        m_seen.Add(box)
+        Dim message As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Boxes.Add(box.Text & ": " & If(message Is Nothing, "", message.GetValue(box)))
+        If m_answers.Count = 0 Then
+            m_unanswered.Add(Boxes.Last())
+            box.DialogResult = DialogResult.Cancel
+        ElseIf TypeOf m_answers.Peek() Is String Then
+            Dim answer As String = m_answers.Dequeue()
+            box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
+        Else
+            CType(m_answers.Dequeue(), Action(Of Form))(box)
+        End If
     End Sub
 
     ''' <summary>Answers a folder picker: chooses or checks the named folders, then OK.</summary>
