@@ -28,19 +28,22 @@ Public Class HostWindow
         Dim page As Control = m_page
         page.Location = New Point(5, 5)
         Dim ok As New Button With {.Text = "OK", .Location = New Point(240, 412)}
-        Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(320, 412)}
+        Dim cancel As New Button With {.Text = "Cancel", .Location = New Point(320, 412)}
         AddHandler ok.Click, Sub()
                                  m_page.Apply()
                                  Close()
                              End Sub
+        AddHandler cancel.Click, Sub() Close()
         AddHandler m_apply.Click, Sub()
                                       m_page.Apply()
                                       OnStatusChange()
                                   End Sub
-        ' Leaving the page clears the help area and lets the page send its help again.
-        AddHandler MouseMove, AddressOf ResetHelp
-        AddHandler m_help.MouseMove, AddressOf ResetHelp
         Controls.AddRange({page, m_help, ok, cancel, m_apply})
+        ' Leaving the page for the rest of the window clears the help area and lets the page send
+        ' its help again.
+        For Each control As Control In {Me, m_help, ok, cancel, m_apply}
+            AddHandler control.MouseMove, AddressOf ResetHelp
+        Next
         CancelButton = cancel
     End Sub
 
