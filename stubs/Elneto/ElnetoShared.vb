@@ -84,8 +84,9 @@ Namespace ElnetoShared
 
         ''' <summary>Appends a dated line, "title: msg", to the module's log file.</summary>
         Public Sub SaveMessage(ByVal moduleName As String, ByVal msg As String, ByVal title As String, ByVal display As Boolean)
-            Directory.CreateDirectory(Path.GetDirectoryName(LogPath(moduleName)))
-            File.AppendAllText(LogPath(moduleName), Now.ToString("yyyy-MM-dd HH:mm:ss") & "  " & title & ": " & msg & Environment.NewLine)
+            Dim logFile As String = LogPath(moduleName)
+            Directory.CreateDirectory(Path.GetDirectoryName(logFile))
+            File.AppendAllText(logFile, Now.ToString("yyyy-MM-dd HH:mm:ss") & "  " & title & ": " & msg & Environment.NewLine)
         End Sub
 
     End Class

@@ -10,7 +10,6 @@ Namespace Microsoft.Office.Interop.Outlook
     End Enum
 
     Public Enum OlObjectClass
-        olContact = 40
         olDistributionList = 69
     End Enum
 
