@@ -835,7 +835,7 @@ ConvertNow:
         chkEnableAutoHide.CheckState = CType(GetSetting(YSUtil_GetAppTitle(), "HideFaxNumber", "EnableAutoHide", "0"), Integer)
 
         m_originalAutoCheckboxState = chkEnableAutoHide.CheckState
-        m_autoNeedsRescan = Not chkEnableAutoHide.CheckState
+        m_autoNeedsRescan = (chkEnableAutoHide.CheckState = CheckState.Unchecked)
 
         ' Always opens on the first tab, whatever the designer selected.
         C1DockingTab1.SelectedIndex = 0

@@ -95,6 +95,13 @@ Public Class JobTests
         Assert.Equal(2 + 1, Boxes.Count)
         Assert.Equal("1", Saved("EnableAutoHide"))
         Assert.Contains("BusinessFaxNumber=Fax:555 0201", Item("Business", "carl"))
+
+        ' Loaded with automatic hiding on, no run is pending: turning it off and on again only shows the notice.
+        Reopen()
+        autoHide = Find(Of CheckBox)("chkEnableAutoHide")
+        autoHide.CheckState = CheckState.Unchecked
+        Answering(Sub() autoHide.CheckState = CheckState.Checked, "OK")
+        Assert.Equal(3 + 1, Boxes.Count)
     End Sub
 
     <Fact>
