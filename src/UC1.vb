@@ -33,7 +33,7 @@ Imports System.ComponentModel
     Dim m_autoNeedsRescan As Boolean
     Dim m_originalAutoCheckboxState As Integer
     ''' <summary>
-    ''' Keeps the restart notice to one showing per load; UserControl_Show clears it.
+    ''' Keeps the restart notice to one showing per load; UC1_Load clears it.
     ''' </summary>
     Dim m_didRestartNotification As Boolean
     Dim m_lastHotHelp As String
@@ -399,7 +399,7 @@ ErrorHandler:
     ''' Language strings are loaded first because the help texts and control captions both read
     ''' m_langStrings. LoadValues comes after the captions are set.
     ''' </summary>
-    Private Sub UserControl_Show() Handles MyBase.Load
+    Private Sub UC1_Load() Handles MyBase.Load
         m_initializing = True
 
         'load language
@@ -471,7 +471,7 @@ ErrorHandler:
     Public Sub DoShowHide(ByRef basePreferenceString As String, ByRef fShow As Boolean)
         ' No handler resumes after an error, so any error ends the whole run. Remaining contacts
         ' and folders are skipped, and the progress display stays where it stopped.
-        On Error GoTo ConvertNow
+        On Error GoTo ErrorHandler
 
         Dim hidden As Integer
         Dim changes As Integer
@@ -575,7 +575,7 @@ ErrorHandler:
                             WriteToLog("DoShowHide", MsgBoxStyle.OkOnly, "Contact: " & contactItem.FullNameAndCompany)
                             ' Re-armed for each contact so that an error in the shared routine
                             ' still reaches the reporting handler.
-                            On Error GoTo ConvertNow
+                            On Error GoTo ErrorHandler
                             changes = HideFaxNumber.HideFaxNumberShared.HFN.ShowHideFaxOneContact(obj, fShow, prefix, "")
                             ' Only a result of exactly 1 causes a save and a count. Any other
                             ' result leaves the contact unsaved.
@@ -615,7 +615,7 @@ ErrorHandler:
         Exit Sub
 ' Reports the most detailed context available: the contact name if one was being processed,
 ' otherwise the item's Class, MessageClass and Subject, otherwise only the stage marker.
-ConvertNow:
+ErrorHandler:
         If Not contactItem Is Nothing Then
             YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lastLineNumber & _
                           "  Folder: " & folderName & "  Contact: " & contactItem.FullNameAndCompany & "  Reason: " & _
@@ -1010,7 +1010,7 @@ ErrorHandler:
     'of the control whose mouse-move event has fired.
     '---------------------------------------------------------------------------
 
-    Private Sub vsIndexTab1_MouseMove(Byval eventSender As System.Object, Byval eventArgs As System.Windows.Forms.MouseEventArgs) Handles C1DockingTab1.MouseMove
+    Private Sub C1DockingTab1_MouseMove(Byval eventSender As System.Object, Byval eventArgs As System.Windows.Forms.MouseEventArgs) Handles C1DockingTab1.MouseMove
         HandleMouseMove(C1DockingTab1.Name)
     End Sub
 
