@@ -473,7 +473,7 @@ ErrorHandler:
         ' and folders are skipped, and the progress display stays where it stopped.
         On Error GoTo ErrorHandler
 
-        Dim hidden As Integer
+        Dim changedContacts As Integer
         Dim changes As Integer
         Dim folderName As String
         Dim folderIndex As Integer
@@ -507,7 +507,7 @@ ErrorHandler:
         Dim engine As ElnetoInterfaceEngine.IEngineAPI
         Dim outlookItems As Outlook.Items = Nothing
         Dim contactItem As Outlook.ContactItem
-        hidden = 0
+        changedContacts = 0
 
 
         WriteToLog("DoShowHide", MsgBoxStyle.OkOnly, "Starting Show/Hide (True/False): " & CStr(fShow))
@@ -582,7 +582,7 @@ ErrorHandler:
                             If changes = 1 Then
                                 lastLineNumber = 20
                                 contactItem.Save()
-                                hidden = hidden + 1
+                                changedContacts = changedContacts + 1
                             End If
                             contactItem = Nothing
                         End If
@@ -606,7 +606,7 @@ ErrorHandler:
         ProgressBar1.Enabled = False
         ' The count covers contacts changed in either direction. For example, 5 changes over 2
         ' folders gives string 38 & "5" & string 39 & "2" & string 40.
-        lblFolderName.Text = YSUtil_GetHelpForControl(m_langStrings, 38) & hidden & _
+        lblFolderName.Text = YSUtil_GetHelpForControl(m_langStrings, 38) & changedContacts & _
                             YSUtil_GetHelpForControl(m_langStrings, 39) & FolderCount & YSUtil_GetHelpForControl(m_langStrings, 40)
         outlookItems = Nothing
         ns = Nothing
@@ -860,14 +860,14 @@ ErrorHandler:
 #End Region 'IModulePropAPI Interface
 
     ''' <summary>
-    ''' Callers pass the routine name first and the log text third. These go to SaveMessage as msg
-    ''' and title. The buttons argument is not used.
+    ''' Callers pass the routine name as the title and the log text as msg. The buttons argument is
+    ''' not used.
     ''' </summary>
-    Private Sub WriteToLog(ByRef msg As String, ByRef buttons As MsgBoxStyle, ByRef title As String)
+    Private Sub WriteToLog(ByRef title As String, ByRef buttons As MsgBoxStyle, ByRef msg As String)
 
         Dim YSL As New CLog
 
-        YSL.SaveMessage("HideFaxNumber", title, msg, False)
+        YSL.SaveMessage("HideFaxNumber", msg, title, False)
 
         YSL = Nothing
 
