@@ -108,31 +108,18 @@ ErrorHandler:
 
         On Error GoTo ErrorHandler
 
-        Dim eid As String
         Dim exm As New CExtendedMAPIProperties
-        Dim f As CFolder
-        Dim Name As String
 
         Dim i As Integer
 
         ' When the picker returns True, the display list is rebuilt from m_manualFolderList, so
         ' row i shows collection item i.
-        If (exm.PickOutlookFolders(CType(m_host.OutlookApplication, Outlook.Application), True, m_manualFolderList, YSUtil_GetHelpForControl(m_langStrings, 35))) Then
+        If (exm.PickOutlookFolders(m_host.OutlookApplication, True, m_manualFolderList, YSUtil_GetHelpForControl(m_langStrings, 35))) Then
 
             lstManualFolderList.ClearItems()
 
             For i = 1 To m_manualFolderList.Count
-                eid = m_manualFolderList.Item(i).EntryId
-                Dim strID As String = m_manualFolderList.Item(i).StoreId
-                Name = m_manualFolderList.Item(i).Name
-
-                lstManualFolderList.AddItem(Name)
-                f = New CFolder
-                f.Name = Name
-                f.EntryId = eid
-
-                f.StoreId = strID
-                f = Nothing
+                lstManualFolderList.AddItem(m_manualFolderList.Item(i).Name)
             Next
             SetDirty()
         End If
@@ -147,30 +134,18 @@ ErrorHandler:
 
 
         On Error GoTo ErrorHandler
-        Dim eid As String
         Dim exm As New CExtendedMAPIProperties
-        Dim f As CFolder
-        Dim Name As String
 
         Dim i As Integer
 
         ' When the picker returns True, the display list is rebuilt from m_autoFolderList, so row
         ' i shows collection item i.
-        If (exm.PickOutlookFolders(CType(m_host.OutlookApplication, Outlook.Application), True, m_autoFolderList, YSUtil_GetHelpForControl(m_langStrings, 35))) Then
+        If (exm.PickOutlookFolders(m_host.OutlookApplication, True, m_autoFolderList, YSUtil_GetHelpForControl(m_langStrings, 35))) Then
 
             lstAutoFolderList.ClearItems()
 
             For i = 1 To m_autoFolderList.Count
-                eid = m_autoFolderList.Item(i).EntryId
-                Dim strID As String = m_autoFolderList.Item(i).StoreId
-                Name = m_autoFolderList.Item(i).Name
-
-                lstAutoFolderList.AddItem(Name)
-                f = New CFolder
-                f.Name = Name
-                f.EntryId = eid
-                f.StoreId = strID
-                f = Nothing
+                lstAutoFolderList.AddItem(m_autoFolderList.Item(i).Name)
             Next
             SetDirty()
             ' If automatic hiding is on, this offers an immediate hide, which also saves the new
@@ -344,8 +319,6 @@ ErrorHandler:
     ''' DoShowHide reads from settings.
     ''' </summary>
     Private Sub txtFaxNumberPrefix_Validating(Byval eventSender As System.Object, Byval eventArgs As System.ComponentModel.CancelEventArgs) Handles txtFaxNumberPrefix.Validating
-        Dim Cancel As Boolean
-        Cancel = eventArgs.Cancel
         ' This default must match the one used in LoadValues, Apply and DoShowHide.
         Dim oldVal As String = GetSetting(YSUtil_GetAppTitle(), "HideFaxNumber", "FaxNumberPrefix", "Fax:")
         If txtFaxNumberPrefix.Text <> oldVal Then
@@ -363,8 +336,6 @@ ErrorHandler:
                 txtFaxNumberPrefix.Text = oldVal
             End If
         End If
-        ' Cancel is passed through unchanged, so this handler never keeps focus in the box.
-        eventArgs.Cancel = Cancel
     End Sub
 
     Private Sub txtEmailAddressPrefix_TextChanged(Byval eventSender As System.Object, Byval eventArgs As System.EventArgs) Handles txtEmailAddressPrefix.TextChanged
@@ -376,8 +347,6 @@ ErrorHandler:
     ''' run was a Show.
     ''' </summary>
     Private Sub txtEmailAddressPrefix_Validating(Byval eventSender As System.Object, Byval eventArgs As System.ComponentModel.CancelEventArgs) Handles txtEmailAddressPrefix.Validating
-        Dim Cancel As Boolean
-        Cancel = eventArgs.Cancel
         Dim oldVal As String = GetSetting(YSUtil_GetAppTitle(), "HideFaxNumber", "EmailAddressPrefix", "Email@")
         If txtEmailAddressPrefix.Text <> oldVal Then
             Dim lastShowHide As Boolean = CBool(GetSetting(YSUtil_GetAppTitle(), "HideFaxNumber", "LastShowHide", CStr(True)))
@@ -392,7 +361,6 @@ ErrorHandler:
                 txtEmailAddressPrefix.Text = oldVal
             End If
         End If
-        eventArgs.Cancel = Cancel
     End Sub
 
     ''' <summary>
