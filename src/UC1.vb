@@ -58,7 +58,7 @@ Imports System.ComponentModel
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, _
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, _
                       "HideFaxNumber.SetDirty")
     End Sub
 
@@ -74,7 +74,7 @@ ErrorHandler:
                 End If
                 If Not m_didRestartNotification Then
                     m_didRestartNotification = True
-                    MsgBox(YSUtil_GetHelpForControl(m_langStrings, 33), MsgBoxStyle.Information + 0, "Hide Fax Numbers")
+                    MsgBox(YSUtil_GetHelpForControl(m_langStrings, 33), MsgBoxStyle.Information, "Hide Fax Numbers")
                 End If
             End If
             SetDirty()
@@ -126,7 +126,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, "HideFaxNumber.ManualChooseMultiFolderButton")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ManualChooseMultiFolderButton")
 
     End Sub
 
@@ -153,14 +153,14 @@ ErrorHandler:
             DoAutoRescan()
 
             If chkEnableAutoHide.CheckState = CheckState.Checked Then
-                MsgBox(YSUtil_GetHelpForControl(m_langStrings, 37), MsgBoxStyle.Information + 0, "Hide Fax Numbers")
+                MsgBox(YSUtil_GetHelpForControl(m_langStrings, 37), MsgBoxStyle.Information, "Hide Fax Numbers")
 
             End If
         End If
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, "HideFaxNumber.AutoChooseMultiFolderButton")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.AutoChooseMultiFolderButton")
 
     End Sub
 
@@ -214,7 +214,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, "HideFaxNumber.ManualChooseFolderButton")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ManualChooseFolderButton")
         Err.Clear()
     End Sub
 
@@ -257,7 +257,7 @@ ErrorHandler:
             Call SetDirty()
             DoAutoRescan()
             If chkEnableAutoHide.CheckState = CheckState.Checked Then
-                MsgBox(YSUtil_GetHelpForControl(m_langStrings, 37), MsgBoxStyle.Information + 0, "Hide Fax Numbers")
+                MsgBox(YSUtil_GetHelpForControl(m_langStrings, 37), MsgBoxStyle.Information, "Hide Fax Numbers")
             End If
 
         End If
@@ -268,7 +268,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, "HideFaxNumber.AutoChooseFolderButton")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.AutoChooseFolderButton")
         Err.Clear()
     End Sub
 
@@ -587,23 +587,23 @@ ErrorHandler:
         If Not contactItem Is Nothing Then
             YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lastLineNumber & _
                           "  Folder: " & folderName & "  Contact: " & contactItem.FullNameAndCompany & "  Reason: " & _
-                          Err.Description, 0, "HideFaxNumber.ConvertNow")
+                          Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ConvertNow")
         Else
             If Not obj Is Nothing Then
                 If folderName <> "" Then
                     YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lastLineNumber & _
                                   "  Class: " & obj.Class & "  MessageClass: " & obj.MessageClass & _
                                   "  Subject: " & obj.Subject & "  Folder: " & folderName & "  Reason: " & _
-                                  Err.Description, 0, "HideFaxNumber.ConvertNow")
+                                  Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ConvertNow")
                 Else
                     YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lastLineNumber & _
                                   "  Class: " & obj.Class & "  MessageClass: " & obj.MessageClass & _
                                   "  Subject: " & obj.Subject & "  Reason: " & _
-                                  Err.Description, 0, "HideFaxNumber.ConvertNow")
+                                  Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ConvertNow")
                 End If
             Else
                 YSUtil_MsgBox("Error occurred.  LastLineNumber: " & lastLineNumber & _
-                              "  Reason: " & Err.Description, 0, "HideFaxNumber.ConvertNow")
+                              "  Reason: " & Err.Description, MsgBoxStyle.OkOnly, "HideFaxNumber.ConvertNow")
             End If
         End If
 
@@ -810,7 +810,7 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description & "  LastLineNumber: " & LastLineNumber, 0, "HideFaxNumber.LoadValues")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description & "  LastLineNumber: " & LastLineNumber, MsgBoxStyle.OkOnly, "HideFaxNumber.LoadValues")
 
     End Sub
 
